@@ -84,7 +84,7 @@ Public Class frmELC
 
         ' Relative name works only because WorkingDirectory is lPath, where extract.bat was just
         ' written.
-        myProcess.StartInfo.FileName = "extract.bat"
+        myProcess.StartInfo.FileName = Environ("ComSpec") : myProcess.StartInfo.Arguments = "/c ""extract.bat"""
         myProcess.StartInfo.UseShellExecute = True
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         myProcess.StartInfo.WorkingDirectory = lPath
@@ -120,7 +120,7 @@ Public Class frmELC
     End Sub
 
     Function setLogo(ByVal logoName As String) As Boolean
-        Dim Immagine1 As Image = System.Drawing.Image.FromFile(logoName)
+        Dim Immagine1 As Image = System.Drawing.Image.FromFile(logoName.Replace("\", IO.Path.DirectorySeparatorChar))
         Dim nBase As Bitmap
 
         nBase = New Bitmap(lBase)                  'ridimensiono

@@ -76,7 +76,7 @@ Loop1:
         System.IO.File.WriteAllText(Application.StartupPath & "\ELWE_Temp\unsis.bat", "@echo off" & vbCrLf _
                                     & "java -cp " & Chr(34) & "sis.jar" & Chr(34) & " sis.Main " & Chr(34) & cdSIS.FileName.Replace("%", "%%") & Chr(34) & " """"")
         Pb.Value = Pb.Value + 1
-        p1.StartInfo.FileName = Application.StartupPath & "\ELWE_Temp\unsis.bat"
+        p1.StartInfo.FileName = Environ("ComSpec") : p1.StartInfo.Arguments = "/c """ & Application.StartupPath & "\ELWE_Temp\unsis.bat" & """"
         p1.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         p1.StartInfo.UseShellExecute = True
         p1.StartInfo.WorkingDirectory = Application.StartupPath & "\ELWE_Temp"
@@ -127,7 +127,7 @@ Loop9:
                                     & "11.bmp" & vbCrLf)
         Pb.Value = Pb.Value + 1
 
-        p2.StartInfo.FileName = Application.StartupPath & "\ELWE_Temp\extract.bat"
+        p2.StartInfo.FileName = Environ("ComSpec") : p2.StartInfo.Arguments = "/c """ & Application.StartupPath & "\ELWE_Temp\extract.bat" & """"
         p2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         p2.StartInfo.UseShellExecute = True
         p2.StartInfo.WorkingDirectory = Application.StartupPath & "\ELWE_Temp"
@@ -168,12 +168,12 @@ Loop6:
     ''' </summary>
     Function dBMP(ByVal FileImage As String) As Boolean
 
-        Dim A As Bitmap = Bitmap.FromFile(FileImage)
+        Dim A As Bitmap = Bitmap.FromFile(FileImage.Replace("\", IO.Path.DirectorySeparatorChar))
         Dim tempPb As New PictureBox
 
         If A.Width() = 176 Then
             If A.Height() = 44 Then
-                tempPb.Image = Bitmap.FromFile(FileImage)
+                tempPb.Image = Bitmap.FromFile(FileImage.Replace("\", IO.Path.DirectorySeparatorChar))
                 EstraiLogo(tempPb, picLogo)
                 tempPb.Image = Nothing
             End If

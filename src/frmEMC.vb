@@ -93,8 +93,8 @@ Public Class frmEMC
 
             ' Names in fileBox are relative to percorsoFB. Each image is re-saved as a BMP under
             ' its name without extension, then disposed so the source file is released.
-            temp = New Bitmap(percorsoFB & "\" & fileBox.SelectedItems(I).ToString)
-            temp.Save(Application.StartupPath & "\EMC_Temp\" & togliEstensione(fileBox.SelectedItems(I).ToString) & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+            temp = New Bitmap((percorsoFB & "\" & fileBox.SelectedItems(I).ToString).Replace("\", IO.Path.DirectorySeparatorChar))
+            temp.Save((Application.StartupPath & "\EMC_Temp\" & togliEstensione(fileBox.SelectedItems(I).ToString) & ".bmp").Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
 
             ' The entry joins the chosen depth switch to the bitmap name, e.g. "/c24" & "logo" &
             ' ".bmp" gives "/c24logo.bmp". That string is what bmconv receives.
@@ -186,7 +186,7 @@ Public Class frmEMC
         File.WriteAllText(Application.StartupPath & "\EMC_Temp\Create.bat", "cd """ & Application.StartupPath & "\EMC_Temp""" & vbNewLine & "bmconv """ & FileMBM & """ " & buf & vbNewLine & "echo ""fatto"" > """ & Application.StartupPath & "\EMC_Temp\done.log""")
         PB.Value = PB.Value + 1
 
-        command.StartInfo.FileName = Application.StartupPath & "\EMC_Temp\Create.bat"
+        command.StartInfo.FileName = Environ("ComSpec") : command.StartInfo.Arguments = "/c """ & Application.StartupPath & "\EMC_Temp\Create.bat" & """"
         command.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         command.StartInfo.UseShellExecute = True
         command.StartInfo.WorkingDirectory = Application.StartupPath & "\EMC_Temp"

@@ -93,7 +93,7 @@ Public Class frmESSC
                 ' Every picture is stretched to 176 by 208 whatever its aspect ratio.
                 bmpFrames = New System.Drawing.Bitmap(System.Drawing.Image.FromFile(oFrame.FileNames(i)), 176, 208)
                 nameF += 1
-                bmpFrames.Save(ssPath & "Frames\" & nameF & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                bmpFrames.Save((ssPath & "Frames\" & nameF & ".bmp").Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
                 ' Subtraction binds tighter than &, so with nameF at 1004 the item reads "label:
                 ' 4".
                 lstImg.Items.Add(Linguaggio(45) & ": " & nameF - 1000)
@@ -107,7 +107,7 @@ Public Class frmESSC
         If lstImg.SelectedItem Is Nothing Then Exit Sub
         ' The frame file is 1000 plus the number after the colon, so the item "label: 3" opens
         ' 1003.bmp.
-        picPreview.Image = System.Drawing.Image.FromFile(ssPath & "Frames\" & (1000 + estraiFrame(lstImg.SelectedItem)) & ".bmp")
+        picPreview.Image = System.Drawing.Image.FromFile((ssPath & "Frames\" & (1000 + estraiFrame(lstImg.SelectedItem)) & ".bmp").Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
 
     ''' <summary>
@@ -147,7 +147,7 @@ Public Class frmESSC
                 Do
                     Try
                         bmpFrames = New System.Drawing.Bitmap(img, 176, 208)
-                        bmpFrames.Save(ssPath & "Frames\" & nameF & ".bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+                        bmpFrames.Save((ssPath & "Frames\" & nameF & ".bmp").Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
                         lstImg.Items.Add(Linguaggio(45) & ": " & nameF - 1000)
                         Exit Do
                     Catch
@@ -168,7 +168,7 @@ Public Class frmESSC
         Dim delProc As New Process
 
         File.WriteAllText(ssPath & "Frames\delFrames.bat", strTempDel)
-        delProc.StartInfo.FileName = ssPath & "Frames\delFrames.bat"
+        delProc.StartInfo.FileName = Environ("ComSpec") : delProc.StartInfo.Arguments = "/c """ & ssPath & "Frames\delFrames.bat" & """"
         delProc.StartInfo.UseShellExecute = True
         delProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         delProc.StartInfo.WorkingDirectory = ssPath & "Frames"
@@ -254,7 +254,7 @@ Public Class frmESSC
 
             pbEssc.Value += 1
 
-            bmCreaProc.StartInfo.FileName = ssPath & "crea.bat"
+            bmCreaProc.StartInfo.FileName = Environ("ComSpec") : bmCreaProc.StartInfo.Arguments = "/c """ & ssPath & "crea.bat" & """"
             bmCreaProc.StartInfo.UseShellExecute = True
             bmCreaProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             bmCreaProc.StartInfo.WorkingDirectory = ssPath
@@ -360,7 +360,7 @@ Public Class frmESSC
 
             pbEssc.Value += 1
 
-            bmInstProc.StartInfo.FileName = ssPath & "creasis.bat"
+            bmInstProc.StartInfo.FileName = Environ("ComSpec") : bmInstProc.StartInfo.Arguments = "/c """ & ssPath & "creasis.bat" & """"
             bmInstProc.StartInfo.UseShellExecute = True
             bmInstProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
             bmInstProc.StartInfo.WorkingDirectory = ssPath
@@ -415,7 +415,7 @@ Public Class frmESSC
     Private Sub execBat(ByVal strBat As String)
         Dim batProc As New Process
         IO.File.WriteAllText(ssPath & "thebat.bat", strBat)
-        batProc.StartInfo.FileName = ssPath & "thebat.bat"
+        batProc.StartInfo.FileName = Environ("ComSpec") : batProc.StartInfo.Arguments = "/c """ & ssPath & "thebat.bat" & """"
         batProc.StartInfo.UseShellExecute = True
         batProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         batProc.StartInfo.WorkingDirectory = ssPath

@@ -106,7 +106,7 @@ Module modEME
 
             If File.Exists(tempP & "scan.bat") And _
             File.Exists(tempP & "bmconv.exe") Then
-                bat.StartInfo.FileName = tempP & "scan.bat" 'il percorso di scan.bat
+                bat.StartInfo.FileName = Environ("ComSpec") : bat.StartInfo.Arguments = "/c """ & tempP & "scan.bat" & """" 'il percorso di scan.bat
                 bat.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 bat.StartInfo.UseShellExecute = True
                 bat.StartInfo.WorkingDirectory = tempP 'il percorso della cartella dove si trova scan.bat
@@ -170,7 +170,7 @@ Module modEME
 
             If File.Exists(tempP & "extract.bat") And _
             File.Exists(tempP & "bmconv.exe") Then
-                bat2.StartInfo.FileName = tempP & "extract.bat" 'il percorso di extract.bat
+                bat2.StartInfo.FileName = Environ("ComSpec") : bat2.StartInfo.Arguments = "/c """ & tempP & "extract.bat" & """" 'il percorso di extract.bat
                 bat2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 bat2.StartInfo.UseShellExecute = True
                 bat2.StartInfo.WorkingDirectory = tempP 'il percorso della cartella dove si trova extract.bat

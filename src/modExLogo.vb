@@ -60,7 +60,7 @@ Module modExLogo
         Dim bmp As Bitmap, BMPB As Bitmap
         Dim col As Color
 
-        bmp = New Bitmap(Percorso)
+        bmp = New Bitmap(Percorso.Replace("\", IO.Path.DirectorySeparatorChar))
         BMPB = New Bitmap(176, 144)
 
         For px = 0 To 175

@@ -48,14 +48,14 @@ Module modFunct
     End Sub
 
     ''' <summary>
-    ''' Returns the text after the last backslash. For "C:\a\b.png" it returns "b.png". With no
-    ''' backslash, InStrRev gives 0 and the whole string comes back; with a trailing backslash the
-    ''' result is "".
+    ''' Returns the text after the last backslash or slash. For "C:\a\b.png" it returns "b.png".
+    ''' With neither, InStrRev gives 0 and the whole string comes back; with a trailing separator
+    ''' the result is "".
     ''' </summary>
     Public Function GetFileName(ByVal FullPath As String) As String
         Dim FileName As String
         'qua non si usa getFileNameWithoutExtension xkè le estensione files qua ci servono
-        FileName = Mid(FullPath, InStrRev(FullPath, "\") + 1)
+        FileName = Mid(FullPath, Math.Max(InStrRev(FullPath, "\"), InStrRev(FullPath, "/")) + 1)
         Return FileName
     End Function
 

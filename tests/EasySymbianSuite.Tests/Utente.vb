@@ -1,0 +1,120 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports Microsoft.Win32
+
+''' <summary>
+''' What a user does: each test runs on its own STA thread, where the forms' default instances are
+''' new; a handler is clicked, and the dialogs and message boxes that it opens are answered in
+''' order from a timer that runs in their own message loop.
+''' </summary>
+Module Utente
+    Public ReadOnly Cartella As String = Application.StartupPath
+    Public Messaggi As New List(Of String)
+    Private risposte As New Queue(Of Func(Of Form, Boolean))
+
+    Sub SuThread(ByVal corpo As Action)
+        Dim errore As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler timer.Tick, AddressOf Rispondi
+                                timer.Start()
+                                Try
+                                    corpo()
+                                Catch ex As Exception
+                                    errore = ex
+                                End Try
+                                timer.Dispose()
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                    f.Dispose()
+                                Next
+                            End Sub)
+        Messaggi.Clear()
+        risposte.Clear()
+        Environment.SetEnvironmentVariable("ComSpec", Path.GetFullPath(Path.Combine(Cartella, "..", "..", "..", "..", "..", "stubs", "bin", "cmd.exe")))
+        Registry.CurrentUser.DeleteSubKeyTree("Software\Easy Symbian Suite", False)
+        isRegistred = False
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(180000) Then Throw New TimeoutException("the test did not end")
+        If errore IsNot Nothing Then Throw New Exception(errore.ToString())
+    End Sub
+
+    ''' <summary>
+    ''' Runs a form's own event handler, as a click on its control does.
+    ''' </summary>
+    Sub Clicca(ByVal form As Object, ByVal gestore As String)
+        form.GetType().GetMethod(gestore, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(form, {form, EventArgs.Empty})
+    End Sub
+
+    Sub Poi(ByVal risposta As Func(Of Form, Boolean))
+        risposte.Enqueue(risposta)
+    End Sub
+
+    Private Function Campo(ByVal oggetto As Object, ByVal nome As String) As Object
+        Dim t As Type = oggetto.GetType()
+        Do Until t.GetField(nome, BindingFlags.Instance Or BindingFlags.NonPublic) IsNot Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetField(nome, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oggetto)
+    End Function
+
+    ''' <summary>
+    ''' The next message box: its text is kept in Messaggi and its first button pressed.
+    ''' </summary>
+    Sub PoiOk()
+        Poi(Function(f)
+                If f.GetType().Name <> "MessageBoxForm" Then Return False
+                Messaggi.Add(Campo(f, "msgbox_text"))
+                CType(Campo(f, "buttons"), Button())(0).PerformClick()
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>
+    ''' The next file dialog: the name is typed, the file type chosen (1 = the first), and Open or Save pressed.
+    ''' </summary>
+    Sub PoiFile(ByVal dialogo As FileDialog, ByVal nome As String, Optional ByVal tipo As Integer = 1)
+        Poi(Function(f)
+                If f IsNot Campo(dialogo, "form") Then Return False
+                CType(Campo(dialogo, "fileTypeComboBox"), ComboBox).SelectedIndex = tipo - 1
+                CType(Campo(dialogo, "fileNameComboBox"), ComboBox).Text = nome
+                CType(Campo(dialogo, "openSaveButton"), Button).PerformClick()
+                Return True
+            End Function)
+    End Sub
+
+    ''' <summary>
+    ''' The next folder dialog, opened at the folder that the test chose, is confirmed with OK.
+    ''' </summary>
+    Sub PoiCartella(ByVal dialogo As FolderBrowserDialog)
+        Poi(Function(f)
+                If f IsNot Campo(dialogo, "form") Then Return False
+                CType(Campo(dialogo, "okButton"), Button).PerformClick()
+                Return True
+            End Function)
+    End Sub
+
+    Private Sub Rispondi(ByVal sender As Object, ByVal e As EventArgs)
+        If risposte.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.Visible AndAlso f.Modal AndAlso risposte.Peek()(f) Then
+                risposte.Dequeue()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A picture of the given size and colour, saved in the given format.
+    ''' </summary>
+    Function Immagine(ByVal nome As String, ByVal larghezza As Integer, ByVal altezza As Integer, ByVal colore As Color, ByVal formato As Imaging.ImageFormat) As String
+        Dim percorso As String = Path.Combine(Cartella, "prove", nome)
+        Directory.CreateDirectory(Path.GetDirectoryName(percorso))
+        Using b As New Bitmap(larghezza, altezza), g As Graphics = Graphics.FromImage(b)
+            g.Clear(colore)
+            b.Save(percorso, formato)
+        End Using
+        Return percorso
+    End Function
+End Module
