@@ -22,6 +22,6 @@ Public Class frmLang
         On Error Resume Next
         setDefLang(cmbLang.SelectedItem & ".ini")
         MsgBox(Linguaggio(20), MsgBoxStyle.Exclamation) '20 Applying and closing application
-        frmMain.Close()
+        Me.Close() : frmMain.BeginInvoke(New MethodInvoker(AddressOf frmMain.Close))
     End Sub
 End Class

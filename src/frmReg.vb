@@ -33,7 +33,7 @@ Public Class frmReg
             SetValue("HKEY_CURRENT_USER\Software\Easy Symbian Suite\Unlock\", "Codice", txtUCode.Text)
             MsgBox(Linguaggio(17) & vbNewLine & vbNewLine & Linguaggio(18), MsgBoxStyle.Information)
             ' After saving, this closes the main form, not just this dialog.
-            frmMain.Close()
+            Me.Close() : frmMain.BeginInvoke(New MethodInvoker(AddressOf frmMain.Close))
 
         End If
 

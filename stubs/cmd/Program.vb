@@ -11,7 +11,12 @@ Module Program
             Console.Error.WriteLine("usage: cmd /c file.bat")
             Return 1
         End If
-        Return RunBatch(Percorso(args(1)))
+        Try
+            Return RunBatch(Percorso(args(1)))
+        Catch ex As Exception
+            Console.Error.WriteLine(ex.Message)
+            Return 1
+        End Try
     End Function
 
     ''' <summary>

@@ -11,7 +11,7 @@ Imports Microsoft.Win32
 Module Utente
     Public ReadOnly Cartella As String = Application.StartupPath
     Public Messaggi As New List(Of String)
-    Private risposte As New Queue(Of Func(Of Form, Boolean))
+    Private risposte As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
 
     Sub SuThread(ByVal corpo As Action)
         Dim errore As Exception = Nothing
@@ -35,8 +35,9 @@ Module Utente
         Registry.CurrentUser.DeleteSubKeyTree("Software\Easy Symbian Suite", False)
         isRegistred = False
         t.SetApartmentState(ApartmentState.STA)
+        t.IsBackground = True
         t.Start()
-        If Not t.Join(180000) Then Throw New TimeoutException("the test did not end")
+        If Not t.Join(60000) Then Throw New TimeoutException("the test did not end")
         If errore IsNot Nothing Then Throw New Exception(errore.ToString())
     End Sub
 
@@ -47,8 +48,11 @@ Module Utente
         form.GetType().GetMethod(gestore, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(form, {form, EventArgs.Empty})
     End Sub
 
-    Sub Poi(ByVal risposta As Func(Of Form, Boolean))
-        risposte.Enqueue(risposta)
+    ''' <summary>
+    ''' The next modal window for which trova is true gets the answer fai.
+    ''' </summary>
+    Sub Poi(ByVal trova As Func(Of Form, Boolean), ByVal fai As Action(Of Form))
+        risposte.Enqueue(Tuple.Create(trova, fai))
     End Sub
 
     Private Function Campo(ByVal oggetto As Object, ByVal nome As String) As Object
@@ -63,47 +67,69 @@ Module Utente
     ''' The next message box: its text is kept in Messaggi and its first button pressed.
     ''' </summary>
     Sub PoiOk()
-        Poi(Function(f)
-                If f.GetType().Name <> "MessageBoxForm" Then Return False
+        Poi(Function(f) f.GetType().Name = "MessageBoxForm",
+            Sub(f)
                 Messaggi.Add(Campo(f, "msgbox_text"))
                 CType(Campo(f, "buttons"), Button())(0).PerformClick()
-                Return True
-            End Function)
+            End Sub)
     End Sub
 
     ''' <summary>
     ''' The next file dialog: the name is typed, the file type chosen (1 = the first), and Open or Save pressed.
     ''' </summary>
     Sub PoiFile(ByVal dialogo As FileDialog, ByVal nome As String, Optional ByVal tipo As Integer = 1)
-        Poi(Function(f)
-                If f IsNot Campo(dialogo, "form") Then Return False
+        Poi(Function(f) f Is Campo(dialogo, "form"),
+            Sub(f)
                 CType(Campo(dialogo, "fileTypeComboBox"), ComboBox).SelectedIndex = tipo - 1
                 CType(Campo(dialogo, "fileNameComboBox"), ComboBox).Text = nome
                 CType(Campo(dialogo, "openSaveButton"), Button).PerformClick()
-                Return True
-            End Function)
+            End Sub)
     End Sub
 
     ''' <summary>
     ''' The next folder dialog, opened at the folder that the test chose, is confirmed with OK.
     ''' </summary>
     Sub PoiCartella(ByVal dialogo As FolderBrowserDialog)
-        Poi(Function(f)
-                If f IsNot Campo(dialogo, "form") Then Return False
-                CType(Campo(dialogo, "okButton"), Button).PerformClick()
-                Return True
-            End Function)
+        Poi(Function(f) f Is Campo(dialogo, "form"), Sub(f) CType(Campo(dialogo, "okButton"), Button).PerformClick())
     End Sub
 
     Private Sub Rispondi(ByVal sender As Object, ByVal e As EventArgs)
         If risposte.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.Visible AndAlso f.Modal AndAlso risposte.Peek()(f) Then
-                risposte.Dequeue()
+            If f.Visible AndAlso f.Modal AndAlso risposte.Peek().Item1.Invoke(f) Then
+                ' While this timer waits for the answer, a new one answers the dialogs that it opens.
+                Dim fai As Action(Of Form) = risposte.Dequeue().Item2
+                Using annidato As New System.Windows.Forms.Timer With {.Interval = 100}
+                    AddHandler annidato.Tick, AddressOf Rispondi
+                    annidato.Start()
+                    fai(f)
+                End Using
                 Exit Sub
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' Starts the launcher as Application.Run does, its window made before it is shown and loaded, and returns it.
+    ''' </summary>
+    Function Avvia() As Form
+        Dim finestra As IntPtr = frmMain.Handle
+        frmMain.Show()
+        Return frmMain
+    End Function
+
+    ''' <summary>
+    ''' Whether the form, active again, closes within five seconds, its posted messages handled meanwhile.
+    ''' </summary>
+    Function Chiuso(ByVal form As Form) As Boolean
+        Dim fine As Date = Now.AddSeconds(5)
+        If Not form.IsDisposed Then form.Activate()
+        Do Until form.IsDisposed OrElse Now > fine
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        Return form.IsDisposed
+    End Function
 
     ''' <summary>
     ''' A picture of the given size and colour, saved in the given format.
