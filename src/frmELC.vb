@@ -87,7 +87,7 @@ Public Class frmELC
         myProcess.StartInfo.FileName = Environ("ComSpec") : myProcess.StartInfo.Arguments = "/c ""extract.bat"""
         myProcess.StartInfo.UseShellExecute = True
         myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-        myProcess.StartInfo.WorkingDirectory = lPath
+        myProcess.StartInfo.WorkingDirectory = lPath.TrimEnd("\"c)
         myProcess.Start()
 
         ' Waits for the batch to finish so lista.txt is complete before it is read; DoEvents keeps

@@ -257,7 +257,7 @@ Public Class frmESSC
             bmCreaProc.StartInfo.FileName = Environ("ComSpec") : bmCreaProc.StartInfo.Arguments = "/c """ & ssPath & "crea.bat" & """"
             bmCreaProc.StartInfo.UseShellExecute = True
             bmCreaProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            bmCreaProc.StartInfo.WorkingDirectory = ssPath
+            bmCreaProc.StartInfo.WorkingDirectory = ssPath.TrimEnd("\"c)
             bmCreaProc.Start()
             pbEssc.Value += 1
             ' Messages keep being pumped while bmconv runs; Blocca keeps the menus from starting a
@@ -363,7 +363,7 @@ Public Class frmESSC
             bmInstProc.StartInfo.FileName = Environ("ComSpec") : bmInstProc.StartInfo.Arguments = "/c """ & ssPath & "creasis.bat" & """"
             bmInstProc.StartInfo.UseShellExecute = True
             bmInstProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-            bmInstProc.StartInfo.WorkingDirectory = ssPath
+            bmInstProc.StartInfo.WorkingDirectory = ssPath.TrimEnd("\"c)
             bmInstProc.Start()
 
 
@@ -418,7 +418,7 @@ Public Class frmESSC
         batProc.StartInfo.FileName = Environ("ComSpec") : batProc.StartInfo.Arguments = "/c """ & ssPath & "thebat.bat" & """"
         batProc.StartInfo.UseShellExecute = True
         batProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
-        batProc.StartInfo.WorkingDirectory = ssPath
+        batProc.StartInfo.WorkingDirectory = ssPath.TrimEnd("\"c)
         batProc.Start()
         Do
             If batProc.HasExited = True Then

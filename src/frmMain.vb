@@ -221,7 +221,8 @@ Public Class frmMain
     ''' hidden. Once it exits, the launcher returns, the tray icon is removed and polling stops.
     ''' </summary>
     Private Sub tmr_esc_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_esc.Tick
-        If ctrl_esc(0).HasExited = True Then
+        ' Under Mono the creator runs as mono-sgen and the name finds nothing, so the started process is watched.
+        If If(ctrl_esc.Length > 0, ctrl_esc(0), ESC_lanch).HasExited = True Then
             Me.Show()
             iconaST.Icon = Nothing
             tmr_esc.Enabled = False

@@ -109,7 +109,7 @@ Module modEME
                 bat.StartInfo.FileName = Environ("ComSpec") : bat.StartInfo.Arguments = "/c """ & tempP & "scan.bat" & """" 'il percorso di scan.bat
                 bat.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 bat.StartInfo.UseShellExecute = True
-                bat.StartInfo.WorkingDirectory = tempP 'il percorso della cartella dove si trova scan.bat
+                bat.StartInfo.WorkingDirectory = tempP.TrimEnd("\"c) 'il percorso della cartella dove si trova scan.bat
                 bat.Start()
                 Exit While
             End If
@@ -173,7 +173,7 @@ Module modEME
                 bat2.StartInfo.FileName = Environ("ComSpec") : bat2.StartInfo.Arguments = "/c """ & tempP & "extract.bat" & """" 'il percorso di extract.bat
                 bat2.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 bat2.StartInfo.UseShellExecute = True
-                bat2.StartInfo.WorkingDirectory = tempP 'il percorso della cartella dove si trova extract.bat
+                bat2.StartInfo.WorkingDirectory = tempP.TrimEnd("\"c) 'il percorso della cartella dove si trova extract.bat
                 bat2.Start()
                 Exit While
             End If

@@ -10,6 +10,7 @@ Imports Microsoft.Win32
 ''' </summary>
 Module Utente
     Public ReadOnly Cartella As String = Application.StartupPath
+    Public ReadOnly Stubs As String = Path.GetFullPath(Path.Combine(Cartella, "..", "..", "..", "..", "..", "stubs", "bin"))
     Public Messaggi As New List(Of String)
     Private risposte As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
 
@@ -31,7 +32,7 @@ Module Utente
                             End Sub)
         Messaggi.Clear()
         risposte.Clear()
-        Environment.SetEnvironmentVariable("ComSpec", Path.GetFullPath(Path.Combine(Cartella, "..", "..", "..", "..", "..", "stubs", "bin", "cmd.exe")))
+        Environment.SetEnvironmentVariable("ComSpec", Path.Combine(Stubs, "cmd.exe"))
         Registry.CurrentUser.DeleteSubKeyTree("Software\Easy Symbian Suite", False)
         isRegistred = False
         t.SetApartmentState(ApartmentState.STA)
@@ -129,6 +130,30 @@ Module Utente
             Thread.Sleep(20)
         Loop
         Return form.IsDisposed
+    End Function
+
+    ''' <summary>
+    ''' Runs a program in a folder and waits for it.
+    ''' </summary>
+    Sub Esegui(ByVal programma As String, ByVal argomenti As String, ByVal dove As String)
+        Dim p As New Process
+        p.StartInfo = New ProcessStartInfo(programma, argomenti) With {.UseShellExecute = False, .WorkingDirectory = dove}
+        p.Start()
+        p.WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' The size and the bits per pixel of each bitmap of a multi-bitmap file, read from its trailer.
+    ''' </summary>
+    Function Bitmaps(ByVal mbm As String) As List(Of Integer())
+        Dim dati As Byte() = File.ReadAllBytes(mbm)
+        Dim trailer As Integer = BitConverter.ToInt32(dati, 16)
+        Dim elenco As New List(Of Integer())
+        For i As Integer = 0 To BitConverter.ToInt32(dati, trailer) - 1
+            Dim o As Integer = BitConverter.ToInt32(dati, trailer + 4 + 4 * i)
+            elenco.Add({BitConverter.ToInt32(dati, o + 8), BitConverter.ToInt32(dati, o + 12), BitConverter.ToInt32(dati, o + 24)})
+        Next
+        Return elenco
     End Function
 
     ''' <summary>
