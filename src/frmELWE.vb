@@ -205,7 +205,7 @@ Loop6:
         cdLogo.Filter = Linguaggio(27) + "|*.bmp"
         cdLogo.ShowDialog()
         If Len(cdLogo.FileName) = 0 Then Exit Sub
-        picLogo.Image.Save(cdLogo.FileName)
+        picLogo.Image.Save(cdLogo.FileName, Imaging.ImageFormat.Bmp)
         cdLogo.FileName = ""
     End Sub
 
@@ -213,7 +213,7 @@ Loop6:
         cdWall.Filter = Linguaggio(27) & "|*.bmp"
         cdWall.ShowDialog()
         If Len(cdWall.FileName) = 0 Then Exit Sub
-        picWall.Image.Save(cdWall.FileName)
+        picWall.Image.Save(cdWall.FileName, Imaging.ImageFormat.Bmp)
         cdWall.FileName = ""
     End Sub
 

@@ -26,9 +26,13 @@ Module Utente
                                     errore = ex
                                 End Try
                                 timer.Dispose()
-                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                    f.Dispose()
+                                ' The launcher too, hidden or not, so that its tray icon goes with it.
+                                For Each f As Form In Application.OpenForms.Cast(Of Form).Concat({My.Forms.m_frmMain}).ToList()
+                                    If f IsNot Nothing Then f.Dispose()
                                 Next
+                                ' Mono's tray icon also ends in its finalizer, which must run while the display is open.
+                                GC.Collect()
+                                GC.WaitForPendingFinalizers()
                             End Sub)
         Messaggi.Clear()
         risposte.Clear()
