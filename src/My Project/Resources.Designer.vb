@@ -8,8 +8,6 @@ Namespace My.Resources
 
         Private resourceMan As Global.System.Resources.ResourceManager
 
-        Private resourceCulture As Global.System.Globalization.CultureInfo
-
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
@@ -21,157 +19,157 @@ Namespace My.Resources
 
         Friend ReadOnly Property exit16x16() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("exit16x16", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("exit16x16"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property sitoweb16x16() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("sitoweb16x16", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("sitoweb16x16"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property informazioni16x16() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("informazioni16x16", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("informazioni16x16"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property img() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("img", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("img"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property image() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("image", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("image"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property salva16x16() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("salva16x16", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("salva16x16"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property ELC() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("ELC", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("ELC"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property kviu() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("kviu", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("kviu"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property AQUA_ICONS_DRIVE_UTILITIES_HD() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("AQUA_ICONS_DRIVE_UTILITIES_HD", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("AQUA_ICONS_DRIVE_UTILITIES_HD"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property AQUA_ICONS_APPLICATION_ICONOGRAPHERX() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("AQUA_ICONS_APPLICATION_ICONOGRAPHERX", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("AQUA_ICONS_APPLICATION_ICONOGRAPHERX"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property EMCIcon() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("EMCIcon", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("EMCIcon"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property EME_Icon() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("EME_Icon", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("EME_Icon"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property ewc() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("ewc", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("ewc"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property ESSC5() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("ESSC5", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("ESSC5"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property Applications_2() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("Applications_2", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("Applications_2"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property lingua() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("lingua", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("lingua"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property ESC_Icon48() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("ESC_Icon48", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("ESC_Icon48"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property ELWE_Icon() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("ELWE_Icon", resourceCulture), System.Drawing.Bitmap)
+                Return CType(ResourceManager.GetObject("ELWE_Icon"), System.Drawing.Bitmap)
             End Get
         End Property
 
         Friend ReadOnly Property ESS_Prot() As System.Drawing.Icon
             Get
-                Return CType(ResourceManager.GetObject("ESS_Prot", resourceCulture), System.Drawing.Icon)
+                Return CType(ResourceManager.GetObject("ESS_Prot"), System.Drawing.Icon)
             End Get
         End Property
 
         Friend ReadOnly Property bmconv() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("bmconv", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("bmconv"), Byte())
             End Get
         End Property
 
         Friend ReadOnly Property bmfconv() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("bmfconv", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("bmfconv"), Byte())
             End Get
         End Property
 
         Friend ReadOnly Property BmpAnimScrPlugin() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("BmpAnimScrPlugin", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("BmpAnimScrPlugin"), Byte())
             End Get
         End Property
 
         Friend ReadOnly Property Loghi() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("Loghi", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("Loghi"), Byte())
             End Get
         End Property
 
         Friend ReadOnly Property makesis() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("makesis", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("makesis"), Byte())
             End Get
         End Property
 
         Friend ReadOnly Property Rar() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("Rar", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("Rar"), Byte())
             End Get
         End Property
 
         Friend ReadOnly Property sis() As Byte()
             Get
-                Return CType(ResourceManager.GetObject("sis", resourceCulture), Byte())
+                Return CType(ResourceManager.GetObject("sis"), Byte())
             End Get
         End Property
     End Module

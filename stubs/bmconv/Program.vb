@@ -111,12 +111,11 @@ Module Program
                 Dim nome As String = s.Substring(If(colore, 1, 0) + CStr(bpp).Length)
                 Dim p As Color() = Palette(bpp)
                 Using bmp As New Bitmap(Percorso(nome))
-                    Dim stride As Integer = Riga(bmp.Width, bpp)
+                    Dim stride As Integer = Riga(bmp.Width, bpp), bytes As Integer = If(bpp = 12, 2, bpp \ 8)
                     Dim dati(stride * bmp.Height - 1) As Byte
                     For y As Integer = 0 To bmp.Height - 1
                         For x As Integer = 0 To bmp.Width - 1
                             Dim v As Integer = Valore(bmp.GetPixel(x, y), bpp, colore, p)
-                            Dim bytes As Integer = If(bpp = 12, 2, bpp \ 8)
                             If bytes = 0 Then
                                 Dim bit As Integer = x * bpp
                                 dati(y * stride + bit \ 8) = dati(y * stride + bit \ 8) Or CByte(v << (bit Mod 8))
@@ -190,12 +189,12 @@ Module Program
             Dim larghezza As Integer = BitConverter.ToInt32(dati, o(i) + 8), altezza As Integer = BitConverter.ToInt32(dati, o(i) + 12)
             Dim bpp As Integer = BitConverter.ToInt32(dati, o(i) + 24), colore As Boolean = BitConverter.ToInt32(dati, o(i) + 28) <> 0
             Dim p As Color() = Palette(bpp)
+            Dim bytes As Integer = If(bpp = 12, 2, bpp \ 8)
             Dim stride As Integer = Riga(larghezza, bpp), inizio As Integer = o(i) + BitConverter.ToInt32(dati, o(i) + 4)
             Using bmp As New Bitmap(larghezza, altezza, Imaging.PixelFormat.Format24bppRgb)
                 For y As Integer = 0 To altezza - 1
                     For x As Integer = 0 To larghezza - 1
                         Dim v As Integer = 0
-                        Dim bytes As Integer = If(bpp = 12, 2, bpp \ 8)
                         If bytes = 0 Then
                             v = (dati(inizio + y * stride + (x * bpp) \ 8) >> ((x * bpp) Mod 8)) And ((1 << bpp) - 1)
                         Else

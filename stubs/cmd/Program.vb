@@ -35,8 +35,9 @@ Module Program
     End Function
 
     Function RunLine(ByVal riga As String) As Integer
-        Dim comando As String = LCase(Split(riga, " ")(0))
-        Dim resto As String = Mid(riga, Len(comando) + 2).Trim()
+        Dim nome As String = Split(riga, " ")(0)
+        Dim comando As String = LCase(nome)
+        Dim resto As String = Mid(riga, Len(nome) + 2).Trim()
         Dim uscita As String = Nothing
 
         If riga = "" OrElse comando.StartsWith("@") OrElse comando = "rem" Then Return 0
@@ -65,7 +66,7 @@ Module Program
                 Next
                 Return 0
         End Select
-        Return RunProgram(Split(riga, " ")(0), resto, uscita)
+        Return RunProgram(nome, resto, uscita)
     End Function
 
     Function PosRedirect(ByVal testo As String) As Integer
