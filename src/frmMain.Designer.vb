@@ -38,7 +38,8 @@ Partial Class frmMain
         Me.RegistraSuiteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.InformazioniToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.Button1 = New System.Windows.Forms.Button
-        Me.iconaST = New System.Windows.Forms.NotifyIcon(Me.components)
+        ' Mono's NotifyIcon(container) leaves the container, so the form's Dispose would not remove the tray icon; on Windows Add finds it already there.
+        Me.iconaST = New System.Windows.Forms.NotifyIcon(Me.components) : Me.components.Add(Me.iconaST)
         Me.Button2 = New System.Windows.Forms.Button
         Me.Button3 = New System.Windows.Forms.Button
         Me.tmr_esc = New System.Windows.Forms.Timer(Me.components)
