@@ -79,7 +79,6 @@ Module Program
         If lingue.Count = 0 Then lingue.Add(1)
 
         Dim ms As New MemoryStream, w As New BinaryWriter(ms)
-        Dim fissa As New List(Of Action)
         ' Header: 100 bytes, its pointers filled in as the parts are written.
         Dim uids As Byte() = BitConverter.GetBytes(uid).Concat(BitConverter.GetBytes(UID2)).Concat(BitConverter.GetBytes(UID3)).ToArray()
         w.Write(uids)
