@@ -76,8 +76,8 @@ Module Program
         If Not colore Then Return ((CInt(c.R) * 299 + CInt(c.G) * 587 + CInt(c.B) * 114) \ 1000) >> (8 - bpp)
         Select Case bpp
             Case 4, 8 : Return Vicino(c, p)
-            Case 12 : Return ((c.R >> 4) << 8) Or ((c.G >> 4) << 4) Or (c.B >> 4)
-            Case 16 : Return ((c.R >> 3) << 11) Or ((c.G >> 2) << 5) Or (c.B >> 3)
+            Case 12 : Return ((CInt(c.R) >> 4) << 8) Or ((CInt(c.G) >> 4) << 4) Or (CInt(c.B) >> 4)
+            Case 16 : Return ((CInt(c.R) >> 3) << 11) Or ((CInt(c.G) >> 2) << 5) Or (CInt(c.B) >> 3)
             Case Else : Return (CInt(c.R) << 16) Or (CInt(c.G) << 8) Or c.B
         End Select
     End Function
