@@ -57,6 +57,7 @@ Public Class frmELC
                 picLogo.Image = tBase
                 caricaBase(tBase)
             Else
+                tBase.Dispose()
                 MsgBox(Linguaggio(84) & "!")
                 Exit Sub
             End If
@@ -96,8 +97,11 @@ Public Class frmELC
             If myProcess.HasExited Then Exit While
             Application.DoEvents()
         End While
+        myProcess.Dispose()
 
         s = System.IO.File.ReadAllLines(lPath & "lista.txt")
+        ' A new base lists the logos anew.
+        cmbLogo.Items.Clear()
         For i = 0 To s.Length - 1
             If Not String.IsNullOrEmpty(s(i)) Then cmbLogo.Items.Add(s(i))
         Next
@@ -126,6 +130,7 @@ Public Class frmELC
         nBase = New Bitmap(lBase)                  'ridimensiono
         picLogo.Image = nBase
         PaintPicture(picLogo, Immagine1, 0, 0, 0, 0)
+        Immagine1.Dispose()
 
         SalvaLogoToolStripMenuItem.Enabled = True
     End Function
@@ -140,8 +145,10 @@ Public Class frmELC
         If Not String.IsNullOrEmpty(oLogo.FileName) Then
             nLogo = New Bitmap(oLogo.FileName)           'carico bitmap
             If nLogo.Width = 97 And nLogo.Height = 25 Then
+                nLogo.Dispose()
                 setLogo(oLogo.FileName)
             Else
+                nLogo.Dispose()
                 MsgBox(Linguaggio(85) & "!")
                 Exit Sub
             End If

@@ -88,12 +88,14 @@ Loop2:
             Application.DoEvents()
             GoTo Loop2
         End If
+        p1.Dispose()
 
-' This repeats until ListaFolder leaves listFine True; mbmPath and mbmName are read only after
-' that.
+' ListaFolder sets listFine only when it finds a picture file, and mbmPath and mbmName are read
+' only after that. A .sis without one has nothing to extract: the run ends with no pictures.
+        listFine = False
 Loop3:
         ListaFolder(Application.StartupPath & "\ELWE_Temp")
-        If listFine = False Then GoTo Loop3
+        If listFine = False Then GoTo Fine
 
         FileCopy(mbmPath, Application.StartupPath & "\ELWE_Temp\" & mbmName)
         Pb.Value = Pb.Value + 1
@@ -118,8 +120,7 @@ Loop9:
         System.IO.File.WriteAllText(Application.StartupPath & "\ELWE_Temp\extract.bat", "cd " & Chr(34) & Application.StartupPath.Replace("%", "%%") & "\ELWE_Temp" & Chr(34) & vbCrLf _
                                     & "bmconv extract.txt")
         Pb.Value = Pb.Value + 1
-        ' Line one names the source file, and the next four name the bitmaps to write. 11.bmp must
-        ' stay last, because the wait below checks only that name.
+        ' Line one names the source file, and the next four name the bitmaps to write.
         System.IO.File.WriteAllText(Application.StartupPath & "\ELWE_Temp\extract.txt", "/u " & mbmName & vbCrLf _
                                     & "0.bmp" & vbCrLf _
                                     & "1.bmp" & vbCrLf _
@@ -134,13 +135,13 @@ Loop9:
         p2.Start()
         Pb.Value = Pb.Value + 1
 
-' Only the existence of 11.bmp is checked. Its appearance is taken to mean the earlier bitmaps are
-' ready.
+' Once the batch has exited, bmconv has written every bitmap the theme holds, four or fewer.
 Loop6:
-        If System.IO.File.Exists(Application.StartupPath & "\ELWE_Temp\11.bmp") = False Then
+        If p2.HasExited = False Then
             Application.DoEvents()
             GoTo Loop6
         End If
+        p2.Dispose()
 
         dBMP(Application.StartupPath & "\ELWE_Temp\0.bmp")
         dBMP(Application.StartupPath & "\ELWE_Temp\1.bmp")
@@ -148,10 +149,12 @@ Loop6:
         dBMP(Application.StartupPath & "\ELWE_Temp\11.bmp")
         Pb.Value = Pb.Value + 1
 
+Fine:
         Me.Enabled = True
-        SalvaBaseToolStripMenuItem.Enabled = True
-        SalvaWallPaperToolStripMenuItem.Enabled = True
-        If isRegistred = True Then ModificaLogoToolStripMenuItem.Enabled = True
+        ' A theme without a 176x44 or a 176x144 bitmap leaves that picture empty, with nothing to save.
+        SalvaBaseToolStripMenuItem.Enabled = picLogo.Image IsNot Nothing
+        SalvaWallPaperToolStripMenuItem.Enabled = picWall.Image IsNot Nothing
+        If isRegistred = True Then ModificaLogoToolStripMenuItem.Enabled = picLogo.Image IsNot Nothing
         ' The temp folder is recreated empty for the next run.
         IO.Directory.Delete(Application.StartupPath & "\ELWE_Temp", True)
         Call System.IO.Directory.CreateDirectory(Application.StartupPath & "\ELWE_Temp")
@@ -175,6 +178,7 @@ Loop6:
             If A.Height() = 44 Then
                 tempPb.Image = Bitmap.FromFile(FileImage.Replace("\", IO.Path.DirectorySeparatorChar))
                 EstraiLogo(tempPb, picLogo)
+                tempPb.Image.Dispose()
                 tempPb.Image = Nothing
             End If
 

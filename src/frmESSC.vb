@@ -148,6 +148,7 @@ Public Class frmESSC
                     Try
                         bmpFrames = New System.Drawing.Bitmap(img, 176, 208)
                         bmpFrames.Save((ssPath & "Frames\" & nameF & ".bmp").Replace("\", IO.Path.DirectorySeparatorChar), System.Drawing.Imaging.ImageFormat.Bmp)
+                        bmpFrames.Dispose()
                         lstImg.Items.Add(Linguaggio(45) & ": " & nameF - 1000)
                         Exit Do
                     Catch
@@ -155,13 +156,14 @@ Public Class frmESSC
                     End Try
                 Loop
             Next
+            img.Dispose()
             CreaScreenSaverToolStripMenuItem.Enabled = True
         End If
     End Sub
 
     ''' <summary>
-    ''' The script deletes only *.bmp, so delFrames.bat stays in Frames. The process is started
-    ''' without waiting, so deletion can still be under way when this returns.
+    ''' The script deletes only *.bmp, so delFrames.bat stays in Frames. It is waited for, so no
+    ''' frame saved after this returns can be deleted by it.
     ''' </summary>
     Private Sub delFrames()
         Dim strTempDel As String = "cd " & """" & ssPath & "Frames" & """" & vbCrLf & "DEL /F /Q *.bmp"
@@ -173,6 +175,7 @@ Public Class frmESSC
         delProc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
         delProc.StartInfo.WorkingDirectory = ssPath & "Frames"
         delProc.Start()
+        delProc.WaitForExit()
     End Sub
 
     Private Sub CreaScreenSaverToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreaScreenSaverToolStripMenuItem.Click

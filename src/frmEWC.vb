@@ -119,7 +119,10 @@ Public Class frmEWC
         If Not String.IsNullOrEmpty(sImg.FileName) Then
             ' The width and height text is converted to numbers here, and the picture is stretched
             ' to exactly that size.
-            Dim immagine As New Bitmap(System.Drawing.Image.FromFile(txtImg.Text), txtW.Text, txtH.Text)
+            Dim sorgente As Image = System.Drawing.Image.FromFile(txtImg.Text)
+            Dim immagine As New Bitmap(sorgente, txtW.Text, txtH.Text)
+            ' Released at once, so that the picture can be saved over its own source file.
+            sorgente.Dispose()
             ' FilterIndex starts at 1 and follows the order of the filter built above, so both
             ' lists must change together.
             Select Case sImg.FilterIndex
@@ -128,6 +131,7 @@ Public Class frmEWC
                 Case 3 : immagine.Save(sImg.FileName, System.Drawing.Imaging.ImageFormat.Gif)
                 Case 4 : immagine.Save(sImg.FileName, System.Drawing.Imaging.ImageFormat.Png)
             End Select
+            immagine.Dispose()
             MsgBox(Linguaggio(31), MsgBoxStyle.Exclamation)
         End If
     End Sub

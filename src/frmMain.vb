@@ -221,6 +221,9 @@ Public Class frmMain
     ''' hidden. Once it exits, the launcher returns, the tray icon is removed and polling stops.
     ''' </summary>
     Private Sub tmr_esc_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmr_esc.Tick
+        ' A creator that failed to start in Load has no process to ask: the error resumes inside the
+        ' first branch, as if it had exited.
+        On Error Resume Next
         ' Under Mono the creator runs as mono-sgen and the name finds nothing, so the started process is watched.
         If If(ctrl_esc.Length > 0, ctrl_esc(0), ESC_lanch).HasExited = True Then
             Me.Show()

@@ -78,9 +78,8 @@ Module modEME
 
         'copia il file mbm nella cartella di temp
         Try
-            ' File.Copy does not overwrite, so if a file with this name is already there, the
-            ' error is swallowed and the older copy gets converted.
-            File.Copy(pFile, tempP & tFile)
+            ' An earlier copy with this name is overwritten, so this file is the one converted.
+            File.Copy(pFile, tempP & tFile, True)
 
         Catch ex As Exception
 
@@ -124,6 +123,7 @@ Module modEME
             End If
             Application.DoEvents()
         End While
+        bat.Dispose()
 
         frmEME.pb.Value = 30
 
@@ -186,6 +186,7 @@ Module modEME
             End If
             Application.DoEvents()
         End While
+        bat2.Dispose()
 
         frmEME.pb.Value = 80
 

@@ -98,7 +98,7 @@ Module modFunct
         Dim g As Graphics
 
         'settiamo alcune proprietà della picturebox
-        If picImageBase Is Nothing Then
+        If picImageBase.Image Is Nothing Then
             picImageBase.Image = img
         End If
 
@@ -119,7 +119,7 @@ Module modFunct
         End If
 
 
-        img.Dispose()
+        If picImageBase.Image IsNot img Then img.Dispose()
         g.Dispose()
         Return True
 

@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 Imports Xunit
 
@@ -29,5 +30,30 @@ Public Class ProveESC
                      Assert.Null(frmMain.iconaST.Icon)
                      Assert.False(frmMain.tmr_esc.Enabled)
                  End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A .pkg argument while Easy SIS Creator is missing: the launcher stays and stops watching.
+    ''' </summary>
+    <Fact>
+    Sub PacchettoSenzaEasySISCreator()
+        Dim creatore As String = Path.Combine(Cartella, "Easy SIS Creator")
+        Directory.Move(creatore, creatore & "_")
+        Try
+            SuThread(Sub()
+                         setDefLang("English.ini")
+                         GetType(ApplicationServices.ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(My.Application, New ObjectModel.ReadOnlyCollection(Of String)({"prova.pkg"}))
+                         Dim suite As Form = Avvia()
+                         Dim fine As Date = Now.AddSeconds(1)
+                         Do Until Now > fine
+                             Application.DoEvents()
+                         Loop
+                         Assert.True(suite.Visible)
+                         Assert.False(frmMain.tmr_esc.Enabled)
+                         Assert.Null(frmMain.iconaST.Icon)
+                     End Sub)
+        Finally
+            Directory.Move(creatore & "_", creatore)
+        End Try
     End Sub
 End Class
