@@ -93,7 +93,6 @@ Loop2:
 ' ListaFolder sets listFine only when it finds a picture file, and mbmPath and mbmName are read
 ' only after that. A .sis without one has nothing to extract: the run ends with no pictures.
         listFine = False
-Loop3:
         ListaFolder(Application.StartupPath & "\ELWE_Temp")
         If listFine = False Then GoTo Fine
 
