@@ -1,10 +1,8 @@
 Module modExLogo
 
     'costanti che specificano le dimensioni del logo operatore da estrarre
+    ' The logo is a 97x25 block whose top-left corner is at (65,2) in the wallpaper.
     Private Const C_WIDTH = 97
-    ''' <summary>
-    ''' The logo is a 97x25 block whose top-left corner is at (65,2) in the wallpaper.
-    ''' </summary>
     Private Const C_HEIGHT = 25
     Private Const C_CWIDTH = 65
     Private Const C_CHEIGHT = 2
@@ -14,8 +12,6 @@ Module modExLogo
     Public Function EstraiLogo(ByVal picSource As PictureBox, ByVal picTarget As PictureBox) As Boolean
         'dichiariamo le variabili necessarie all'elaborazione
         Dim col As Color
-        Dim x As Integer
-        Dim y As Integer
         Dim px As Integer
         Dim py As Integer
         'variabili che salvano temporaneamente i riferimenti alle
@@ -29,16 +25,12 @@ Module modExLogo
         D = New Bitmap(C_WIDTH, C_HEIGHT)
         '--------------------------------------------------------------
 
-        x = 0
-        y = 0
-
 
         'eseguiamo due cicli per prendere tutti i pixel del logo operatore
         For px = C_CWIDTH To C_CWIDTH + C_WIDTH - 1
             For py = C_CHEIGHT To C_CHEIGHT + C_HEIGHT - 1
                 col = S.GetPixel(px, py)
-                ' 65 and 2 here must match C_CWIDTH and C_CHEIGHT, so change them together.
-                D.SetPixel(px - 65, py - 2, col)
+                D.SetPixel(px - C_CWIDTH, py - C_CHEIGHT, col)
             Next
         Next
         '--------------------------------------------------------------
