@@ -94,7 +94,6 @@ Module modFunct
         On Error Resume Next
 
         Dim img As Bitmap : img = New Bitmap(picImageBase.Width, picImageBase.Height)
-        Dim bmpPic As Bitmap
         Dim g As Graphics
 
         'settiamo alcune proprietà della picturebox
@@ -103,7 +102,6 @@ Module modFunct
         End If
 
         ' The drawing goes straight onto the PictureBox's current image and changes it in place.
-        bmpPic = picImageBase.Image
         g = Graphics.FromImage(picImageBase.Image)
 
         ' Both sizes must be nonzero to scale the overlay; if either is 0, it is drawn at its own
@@ -134,7 +132,6 @@ Module modFunct
 
         Dim Nome As String = ""
         Dim Separatori() As String
-        Separatori = Nothing
 
         Dim i As Integer = 0
 
@@ -142,9 +139,9 @@ Module modFunct
 
         For i = 0 To Separatori.Length - 2
             If i = Separatori.Length - 2 Then
-                Nome &= Separatori(i).ToString
+                Nome &= Separatori(i)
             Else
-                Nome &= Separatori(i).ToString & "."
+                Nome &= Separatori(i) & "."
             End If
         Next
 
