@@ -197,7 +197,7 @@ Fine:
 
     Private Sub InformazioniToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InformazioniToolStripMenuItem.Click
         MsgBox("Easy Logo & WallPaper Extractor v2.0" & vbCrLf & vbCrLf & _
-               Linguaggio(19) & ": Example Studio", 64)
+               Linguaggio(19) & ": Example Studio", MsgBoxStyle.Information)
     End Sub
 
     Private Sub SitoWebToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SitoWebToolStripMenuItem.Click

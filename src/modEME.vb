@@ -12,7 +12,7 @@ Module modEME
         Dim bat As Process
         Dim bat2 As Process
         Dim n As Integer, c As Integer
-        Dim i As Integer, y2 As Integer
+        Dim i As Integer, nImmagini As Integer
 
         'nome file
         Dim tFile As String = GetFileName(pFile)
@@ -32,7 +32,7 @@ Module modEME
 
 
         'imposta variabile
-        y2 = 0
+        nImmagini = 0
         i = 0
         n = 1
         c = 1
@@ -133,25 +133,25 @@ Module modEME
         log = File.ReadAllLines(tempP & "temp.log")
         ' This assumes the fourth line of the verbose log holds the image count, and the last
         ' numeric token on that line is taken. A log shorter than four lines throws here.
-        lineSplit = Microsoft.VisualBasic.Split(Trim(log(3)), " ", , 0)
+        lineSplit = Microsoft.VisualBasic.Split(Trim(log(3)), " ", , CompareMethod.Binary)
 
 
 
-        'trova numero di immagini e lo salva nella variabile y2
+        'trova numero di immagini e lo salva nella variabile nImmagini
         For i = 0 To lineSplit.Length - 1
             If IsNumeric(lineSplit(i)) Then
-                y2 = lineSplit(i)
+                nImmagini = lineSplit(i)
             End If
         Next
 
         frmEME.pb.Value = 40
 
-        ' myArray has y2+1 slots. With y2 = 3, extract.txt holds "/u name.mbm", img1.bmp, img2.bmp
-        ' and img3.bmp.
-        Dim myArray(y2) As String
+        ' myArray has nImmagini+1 slots. With nImmagini = 3, extract.txt holds "/u name.mbm", img1.bmp,
+        ' img2.bmp and img3.bmp.
+        Dim myArray(nImmagini) As String
         myArray(0) = "/u " & tFile
 
-        For n = 1 To y2
+        For n = 1 To nImmagini
             myArray(n) = "img" & n & ".bmp"
         Next
 
@@ -191,7 +191,7 @@ Module modEME
         frmEME.pb.Value = 80
 
         'prova se ha estratto
-        If Not File.Exists(tempP & "img" & y2 & ".bmp") Then
+        If Not File.Exists(tempP & "img" & nImmagini & ".bmp") Then
             MsgBox(Linguaggio(62) & "!", MsgBoxStyle.Critical)
 
             frmEME.btnScegli.Enabled = True
@@ -210,7 +210,7 @@ Module modEME
 
         frmEME.lstFiles.Items.Clear()
 
-        For c = 1 To y2
+        For c = 1 To nImmagini
 
             frmEME.lstFiles.Items.Add("img" & c & ".bmp")
 
