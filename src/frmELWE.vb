@@ -90,8 +90,9 @@ Loop2:
         End If
         p1.Dispose()
 
-' ListaFolder sets listFine only when it finds a picture file, and mbmPath and mbmName are read
-' only after that. A .sis without one has nothing to extract: the run ends with no pictures.
+        ' ListaFolder sets listFine only when it finds a picture file, and mbmPath and mbmName are
+        ' read only after that. A .sis without one has nothing to extract: the run ends with no
+        ' pictures.
         listFine = False
         ListaFolder(Application.StartupPath & "\ELWE_Temp")
         If listFine = False Then GoTo Fine
